@@ -40,6 +40,16 @@ case "$1" in
         echo "The site is at $URL (Ctrl-C stops it)"
         wait
         ;;
-    test) build ;;
+    test)
+        build
+        dotnet build tests/Tests.vbproj -nologo -v q
+        start_site "$(free_port)"
+        # The first request compiles the master page: wait for the page to answer.
+        for _ in $(seq 60); do
+            curl -sf -o /dev/null "$URL" && break
+            sleep 1
+        done
+        SITE_URL="$URL" mono "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe" tests/bin/Tests.dll
+        ;;
     *) echo "usage: bash run.sh build|start [PORT]|test" >&2; exit 2 ;;
 esac
