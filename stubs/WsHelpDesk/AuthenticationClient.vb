@@ -7,9 +7,7 @@ Namespace MelleLio.WsHelpDesk.Proxy
 
         ''' <summary>The accounts of the customer whose login id is parentLoginId, in the table "Account".</summary>
         Public Function GetHdAccountsAndMenus(ByVal userId As Integer, ByVal parentLoginId As Integer) As DataSet
-            Dim result As New DataSet()
-            result.Tables.Add(HelpDeskStore.Query("Account", String.Format("LoginId = {0}", parentLoginId), False))
-            Return result
+            Return HelpDeskStore.Query("Account", String.Format("LoginId = {0}", parentLoginId), False)
         End Function
 
         Public Sub Close()

@@ -7,9 +7,7 @@ Namespace MelleLio.WsHelpDesk.Proxy
 
         ''' <summary>The account's row, with its AccountTypeCode, as the first table.</summary>
         Public Function GetAccountDetails(ByVal orgElementId As Integer, ByVal accountId As Integer) As DataSet
-            Dim result As New DataSet()
-            result.Tables.Add(HelpDeskStore.Query("Account", String.Format("OrgElementId = {0} AND AccountId = {1}", orgElementId, accountId), False))
-            Return result
+            Return HelpDeskStore.Query("Account", String.Format("OrgElementId = {0} AND AccountId = {1}", orgElementId, accountId), False)
         End Function
 
         Public Sub Close()

@@ -16,12 +16,13 @@ Namespace MelleLio.WsHelpDesk.Proxy
             Return ds
         End Function
 
-        ''' <summary>The rows of a seed table that pass the filter, as a new table.</summary>
-        Friend Shared Function Query(ByVal tableName As String, ByVal filter As String, ByVal distinct As Boolean, ByVal ParamArray columns() As String) As DataTable
+        ''' <summary>The rows of a seed table that pass the filter, as the table of a new DataSet.</summary>
+        Friend Shared Function Query(ByVal tableName As String, ByVal filter As String, ByVal distinct As Boolean, ByVal ParamArray columns() As String) As DataSet
             SyncLock Data
                 Dim view As New DataView(Data.Tables(tableName), filter, String.Join(",", columns), DataViewRowState.CurrentRows)
-                If columns.Length = 0 Then Return view.ToTable(tableName)
-                Return view.ToTable(tableName, distinct, columns)
+                Dim result As New DataSet()
+                result.Tables.Add(If(columns.Length = 0, view.ToTable(tableName), view.ToTable(tableName, distinct, columns)))
+                Return result
             End SyncLock
         End Function
 

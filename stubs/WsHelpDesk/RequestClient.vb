@@ -12,18 +12,15 @@ Namespace MelleLio.WsHelpDesk.Proxy
         ''' else the numbers of leaves per book offered for that type and number (NoOfLeavesPerBook).
         ''' </summary>
         Public Function GetChequeDetailsToRequest(ByVal accountTypeCode As Integer, ByVal noOfChequeBook As Integer) As DataSet
-            Dim result As New DataSet()
             If noOfChequeBook = 0 Then
-                result.Tables.Add(HelpDeskStore.Query("ChequeBookOffer", String.Format("AccountTypeCode = {0}", accountTypeCode), True, "NoOfChequeBook"))
-            Else
-                result.Tables.Add(HelpDeskStore.Query("ChequeBookOffer", String.Format("AccountTypeCode = {0} AND NoOfChequeBook = {1}", accountTypeCode, noOfChequeBook), True, "NoOfLeavesPerBook"))
+                Return HelpDeskStore.Query("ChequeBookOffer", String.Format("AccountTypeCode = {0}", accountTypeCode), True, "NoOfChequeBook")
             End If
-            Return result
+            Return HelpDeskStore.Query("ChequeBookOffer", String.Format("AccountTypeCode = {0} AND NoOfChequeBook = {1}", accountTypeCode, noOfChequeBook), True, "NoOfLeavesPerBook")
         End Function
 
         ''' <summary>One row whose "value" is 1 when the account exists under that OrgElementId with the cheque book facility, else 0.</summary>
         Public Function CheckChequeBookExistorNot(ByVal accountId As Integer, ByVal orgElementId As Integer) As DataSet
-            Dim found As DataTable = HelpDeskStore.Query("Account", String.Format("AccountId = {0} AND OrgElementId = {1} AND ChequeBookFacility = True", accountId, orgElementId), False)
+            Dim found As DataTable = HelpDeskStore.Query("Account", String.Format("AccountId = {0} AND OrgElementId = {1} AND ChequeBookFacility = True", accountId, orgElementId), False).Tables(0)
             Dim result As New DataSet()
             Dim table As DataTable = result.Tables.Add()
             table.Columns.Add("value", GetType(Integer))
