@@ -77,6 +77,7 @@ Partial Class ChequeBookRequest
                     Show("Request already submitted.")
                 End If
             Else
+                clnt.Close()
                 Show("Cheque Book facility Is Not available to this account", MessageBox.eMessageType.Information)
             End If
         Catch ex As Exception
@@ -108,7 +109,8 @@ Partial Class ChequeBookRequest
             sbRequestParamList.AppendFormat("@p_OrgElementId : {0} |", OrgElementId.ToString())
             sbRequestParamList.AppendFormat("@p_RequestStatusId : {0} |", 201)
             sbRequestParamList.AppendFormat("@p_RequestDateTime : {0} |", DateTime.Now.ToShortDateString())
-            sbRequestParamList.AppendFormat("@p_RequestDetails : {0} |", uxRemarks.Text)
+            ' A "|" in the remarks goes doubled, so that it is not read as the separator.
+            sbRequestParamList.AppendFormat("@p_RequestDetails : {0} |", uxRemarks.Text.Replace("|", "||"))
             sbRequestParamList.AppendFormat("@p_RequestType : {0} |", 2)
             sbRequestParamList.AppendFormat("@p_NumberOfLeaves : {0} |", CInt(uxNoOfleaves.Text.Trim))
             sbRequestParamList.AppendFormat("@p_NumberOfChequeBook : {0} |", CInt(uxNoOfChequeBook.Text))
@@ -182,6 +184,7 @@ Partial Class ChequeBookRequest
         Dim Dt As System.Data.DataSet
         Dim authClnt As Proxy.AuthenticationClient = New Proxy.AuthenticationClient
         Dt = authClnt.GetHdAccountsAndMenus(Pelravia.Bank.SessionHelper.User.UserId, CInt(Session("ParentLoginId")))
+        authClnt.Close()
         Dim Dr As DataRow
         Flag = 0
         For Each Dr In Dt.Tables("Account").Rows

@@ -100,7 +100,7 @@ Namespace ASP
 
         <DebuggerNonUserCode>
         Private Sub __BuildControl__control7(__ctrl As TableItemStyle)
-            __ctrl.CssClass = ".selnora-th"
+            __ctrl.CssClass = "selnora-th"
             __ctrl.HorizontalAlign = HorizontalAlign.Left
         End Sub
 
@@ -114,7 +114,7 @@ Namespace ASP
 
         <DebuggerNonUserCode>
         Private Sub __BuildControl__control9(__ctrl As TableItemStyle)
-            __ctrl.CssClass = ".selnora-th"
+            __ctrl.CssClass = "selnora-th"
             __ctrl.HorizontalAlign = HorizontalAlign.Left
         End Sub
 
@@ -135,7 +135,7 @@ Namespace ASP
 
         <DebuggerNonUserCode>
         Private Sub __BuildControl__control12(__ctrl As TableItemStyle)
-            __ctrl.CssClass = ".selnora-th"
+            __ctrl.CssClass = "selnora-th"
             __ctrl.HorizontalAlign = HorizontalAlign.Left
         End Sub
 
@@ -150,7 +150,7 @@ Namespace ASP
 
         <DebuggerNonUserCode>
         Private Sub __BuildControl__control14(__ctrl As TableItemStyle)
-            __ctrl.CssClass = ".selnora-th"
+            __ctrl.CssClass = "selnora-th"
             __ctrl.HorizontalAlign = HorizontalAlign.Left
         End Sub
 
@@ -227,7 +227,7 @@ Namespace ASP
         <DebuggerNonUserCode>
         Private Sub __BuildControl__control20(__ctrl As TableItemStyle)
             __ctrl.HorizontalAlign = HorizontalAlign.Left
-            __ctrl.CssClass = ".selnora-th"
+            __ctrl.CssClass = "selnora-th"
         End Sub
 
         <DebuggerNonUserCode>

@@ -29,14 +29,14 @@ Namespace MelleLio.WsHelpDesk.Proxy
         End Function
 
         ''' <summary>
-        ''' Saves the request given as "@p_Name : value |" pairs and returns its new id, or 0 when the
-        ''' account already has a pending request.
+        ''' Saves the request given as "@p_Name : value |" pairs, where a "|" within a value goes doubled,
+        ''' and returns its new id, or 0 when the account already has a pending request.
         ''' </summary>
         Public Function SaveChequeBookRequestWithChannel(ByVal parameters As String) As Integer
             Dim values As New Dictionary(Of String, String)
-            For Each pair As String In parameters.Split("|"c)
+            For Each pair As String In Text.RegularExpressions.Regex.Split(parameters, "(?<!\|)\|(?!\|)")
                 Dim colon As Integer = pair.IndexOf(":"c)
-                If colon > 0 Then values(pair.Substring(0, colon).Trim()) = pair.Substring(colon + 1).Trim()
+                If colon > 0 Then values(pair.Substring(0, colon).Trim()) = pair.Substring(colon + 1).Trim().Replace("||", "|")
             Next
             Dim accountId As Integer = CInt(values("@p_AccountId"))
             SyncLock HelpDeskStore.Data
