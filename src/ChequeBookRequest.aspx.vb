@@ -45,7 +45,7 @@ Partial Class ChequeBookRequest
                 Dim rdo As RadioButton = CType(uxChequeBookGrid.Rows(i).Cells(0).FindControl("uxselectrdo"), RadioButton)
                 If (rdo.Checked) Then
                     Hidacc = CType(uxChequeBookGrid.Rows(i).Cells(0).FindControl("hidgridaccountId"), Web.UI.WebControls.HiddenField)
-                    accid = Convert.ToInt64(Convert.ToInt32(uxChequeBookGrid.DataKeys(i).Item("OrgElementId")))
+                    accid = Convert.ToInt32(uxChequeBookGrid.DataKeys(i).Item("OrgElementId"))
                 End If
             Next
             ' The account ID comes back from the posted hidden field, so it is matched against the
@@ -144,8 +144,6 @@ Partial Class ChequeBookRequest
             If Not IsPostBack Then
 
                 If Session("HelpDesk_AccountList") IsNot Nothing Then
-                    Dim dt As DataSet = New DataSet()
-                    dt = DirectCast(Session("HelpDesk_AccountList"), DataSet)
                     Me.BindAccountGrid()
                 End If
                 Me.LoadDetails()
@@ -221,7 +219,6 @@ Partial Class ChequeBookRequest
     ''' or disables Submit according to the account type.
     ''' </summary>
     Private Sub LoadDetails()
-        Dim accountList As New List(Of Pelravia.Bank.Model.g_AccountHead)
         Dim dsAccountDetails As DataSet = New DataSet()
         For i As Integer = 0 To uxChequeBookGrid.Rows.Count - 1
             Dim rdo As RadioButton = CType(uxChequeBookGrid.Rows(i).Cells(0).FindControl("uxselectrdo"), RadioButton)

@@ -5,7 +5,4 @@ Namespace Pelravia.Bank.Model
         Public Property UserId As Integer
     End Class
 
-    Public Class g_AccountHead
-    End Class
-
 End Namespace
