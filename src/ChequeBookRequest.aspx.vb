@@ -56,15 +56,15 @@ Partial Class ChequeBookRequest
             End If
             clnt = New Proxy.RequestClient
             Dt = clnt.CheckChequeBookExistorNot(Hidacc.Value, accid)
-            Dim length As Integer
+            Dim eligibility As Integer
 
             If Dt.Tables.Count > 0 AndAlso Dt.Tables(0).Rows.Count > 0 Then
-                length = Dt.Tables(0).Rows(0)("value").ToString()
+                eligibility = Dt.Tables(0).Rows(0)("value").ToString()
             End If
 
             ' Only a returned "value" of 1 allows the request. If the service returns no table or
-            ' no rows, length stays 0 and the account is reported as not eligible.
-            If length = 1 Then
+            ' no rows, eligibility stays 0 and the account is reported as not eligible.
+            If eligibility = 1 Then
                 Dim RequestId As Integer
                 RequestId = clnt.SaveChequeBookRequestWithChannel(GenerateXMLForSaving(Hidacc.Value, accid).ToString())
                 clnt.Close()
@@ -192,11 +192,11 @@ Partial Class ChequeBookRequest
         Next
 
         If Flag > 0 Then
-            Dim View2 As DataTable
-            View2 = Dt.Tables("Account").Select("ChequeBookFacility = True ").CopyToDataTable()
+            Dim chequeBookAccounts As DataTable
+            chequeBookAccounts = Dt.Tables("Account").Select("ChequeBookFacility = True ").CopyToDataTable()
             Dt.Tables("Account").Clear()
-            Dt.Tables("Account").Merge(View2)
-            View2.Dispose()
+            Dt.Tables("Account").Merge(chequeBookAccounts)
+            chequeBookAccounts.Dispose()
 
             uxChequeBookGrid.DataSource = Dt.Tables("Account")
 
@@ -204,8 +204,8 @@ Partial Class ChequeBookRequest
 
             ' Checking the first row on the current page means LoadDetails always finds a selected
             ' account right after binding.
-            Dim favRadio As Web.UI.WebControls.RadioButton = CType(uxChequeBookGrid.Rows(0).Cells(0).FindControl("uxselectrdo"), Web.UI.WebControls.RadioButton)
-            favRadio.Checked = True
+            Dim firstRowRadio As Web.UI.WebControls.RadioButton = CType(uxChequeBookGrid.Rows(0).Cells(0).FindControl("uxselectrdo"), Web.UI.WebControls.RadioButton)
+            firstRowRadio.Checked = True
         Else
             uxSubmit.Enabled = False
             Throw New ApplicationException("Accounts not found.")
@@ -296,11 +296,11 @@ Partial Class ChequeBookRequest
     End Sub
     Private Sub uxChequeBookGrid_RowEditing(sender As Object, e As GridViewEditEventArgs) Handles uxChequeBookGrid.RowEditing
         If DirectCast(uxChequeBookGrid.Rows(e.NewEditIndex).FindControl("uxShowBalance"), LinkButton).Text = "Show Balance" Then
-            Dim LblAccBalance As String = DirectCast(uxChequeBookGrid.Rows(e.NewEditIndex).FindControl("hdBalance"), HiddenField).Value
+            Dim accountBalance As String = DirectCast(uxChequeBookGrid.Rows(e.NewEditIndex).FindControl("hdBalance"), HiddenField).Value
             ' RowEditing is used as a show/hide toggle. The absolute balance is shown to two
             ' decimals, with Cr when positive and Dr otherwise; for example -1234.5 shows as
             ' "1234.50 Dr".
-            DirectCast(uxChequeBookGrid.Rows(e.NewEditIndex).FindControl("uxShowBalance"), LinkButton).Text = Math.Abs(CDbl(LblAccBalance)).ToString("F2") + IIf(LblAccBalance > 0, " Cr ", " Dr ")
+            DirectCast(uxChequeBookGrid.Rows(e.NewEditIndex).FindControl("uxShowBalance"), LinkButton).Text = Math.Abs(CDbl(accountBalance)).ToString("F2") + IIf(accountBalance > 0, " Cr ", " Dr ")
             DirectCast(uxChequeBookGrid.Rows(e.NewEditIndex).FindControl("uxShowBalance"), LinkButton).ForeColor = Color.Navy
             DirectCast(uxChequeBookGrid.Rows(e.NewEditIndex).FindControl("uxHideBalance"), LinkButton).Visible = True
         Else
